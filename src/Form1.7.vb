@@ -207,7 +207,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub PB_Zeichen_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PB_Zeichen.MouseDown
-        Dim X_pos
+        Dim X_pos, i
 
         ' Paint is suppressed while the pen state and controls are updated.
         Start = True
