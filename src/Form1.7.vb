@@ -94,6 +94,7 @@ Partial Public Class Form1
                 ComboBox9.SelectedIndex = 0
                 ComboBox10.SelectedIndex = 0
 
+                CfgFile.Close()
                 MsgBox("Failed to load the configuration file!")
             End If
         Catch

@@ -9,8 +9,8 @@ Module Helpers
     ' skin, format, letters, always point. These are the defaults of Form1_Load.
     Public Const DefaultConfig As String = "0|1|2|3|4|5|6|7|0|False|" &
         "|b||d||h|DB|;|False|False|" &
-        "0b|||||0x|.db|;|False|False|" &
-        "0b|||||0x||//|False|False|" &
+        "0b||||0x||.db|;|False|False|" &
+        "0b||||0x|||//|False|False|" &
         "0|0|False|False"
     Public Const ConfigHeader As String = "DraroMex 7 Segment X51 Config File - Version1.0"
 
@@ -40,6 +40,15 @@ Module Helpers
         Return form
     End Function
 
+    ' Closes the window as a user does; the program's closing shows no message.
+    Public Sub CloseForm(form As Form1)
+        Using answering As New Answerer(DialogResult.OK)
+            form.Close()
+            Pump(100)
+            Assert.Empty(answering.Seen)
+        End Using
+    End Sub
+
     ' Lets the window handle its messages and timers for a while.
     Public Sub Pump(Optional milliseconds As Integer = 300)
         Dim until = DateTime.Now.AddMilliseconds(milliseconds)
@@ -58,6 +67,17 @@ Module Helpers
         End Using
     End Function
 
+    ' A mouse click on the picture at (x, y), as PB_Zeichen hands it to the program.
+    Public Sub ClickPicture(form As Form1, x As Integer, y As Integer)
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.PB_Zeichen, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+        Pump()
+    End Sub
+
+    Public Function Picture(form As Form1) As Bitmap
+        Pump()
+        Return CType(form.PB_Zeichen.Image, Bitmap)
+    End Function
+
     ' Answers every other open window (a message box, a file or print dialog) as a user would.
     Public Class Answerer
         Implements IDisposable
@@ -74,7 +94,12 @@ Module Helpers
                 If TypeOf other Is Form1 OrElse Not other.Visible Then Continue For
                 Dim text = other.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 Seen.Add(If(text Is Nothing, other.Text, CStr(text.GetValue(other))))
-                other.DialogResult = Answer
+                ' A file dialog takes its name only from its own Save or Open button.
+                If text Is Nothing AndAlso Answer = DialogResult.OK AndAlso other.AcceptButton IsNot Nothing Then
+                    other.AcceptButton.PerformClick()
+                Else
+                    other.DialogResult = Answer
+                End If
             Next
         End Sub
 
