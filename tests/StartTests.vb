@@ -5,7 +5,7 @@ Public Class StartTests
         Dim seen As New List(Of String)
         Dim form = StartForm("7|6|5|4|3|2|1|0|2|True|" &
                              "%|b|+|d|$|h|DB|;|False|False|" &
-                             "0b|||||0x|.db|;|True|False|" &
+                             "0b||||0x||.db|;|True|False|" &
                              "0b|U||U|0x|U||//|True|False|" &
                              "5|2|True|True", seen:=seen)
         Try
@@ -27,6 +27,7 @@ Public Class StartTests
             CloseForm(form)
         End Try
     End Sub
+
     <Fact>
     Public Sub AFileNamedAtStartIsLoadedAfterYes()
         ' Under dotnet test the first argument is the test host's "--port": a signs file of that
@@ -117,6 +118,7 @@ Public Class StartTests
     Public Sub QuitEndsTheProgram()
         Dim exe = New Uri(GetType(Form1).Assembly.CodeBase).LocalPath
         File.WriteAllText(Path.Combine(Path.GetDirectoryName(exe), "7 Segment X51-config.spinf"), ConfigHeader & vbCrLf & DefaultConfig.Replace("|", vbCrLf) & vbCrLf)
+        File.Delete(Path.Combine(Path.GetDirectoryName(exe), "7 Segment X51-olddata.s7d"))
         Using program = Process.Start(New ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False, .WorkingDirectory = Path.GetDirectoryName(exe)})
             Try
                 Dim search = Process.Start(New ProcessStartInfo("timeout", "60 xdotool search --sync --onlyvisible --name ""^7 Segment X51$""") With {.UseShellExecute = False, .RedirectStandardOutput = True})
