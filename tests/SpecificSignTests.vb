@@ -132,7 +132,7 @@ Public Class SpecificSignTests
     End Sub
 
     <Fact>
-    Public Sub TheOlderVersion10LayoutLoadsToo()
+    Public Sub TheOlderVersion10LayoutLoadsAndOtherFilesAreRefused()
         Dim file = Path.Combine(Path.GetTempPath(), "7seg-old.s7d")
         Dim text As New Text.StringBuilder("DraroMex 7 Segment X51 Data File (S7D) - Version1.0" & vbCrLf)
         For sign = 1 To 8
@@ -149,6 +149,11 @@ Public Class SpecificSignTests
             Assert.Equal({"old1", "True", "False"}, {form.TB_SignName.Text, form.CBK_SegmentA.Checked.ToString(), form.CBK_SegmentB.Checked.ToString()})
             form.BTN_Display4.PerformClick()
             Assert.Equal({"old4", "True", "False"}, {form.TB_SignName.Text, form.CBK_SegmentD.Checked.ToString(), form.CBK_SegmentA.Checked.ToString()})
+
+            IO.File.WriteAllText(file, "DraroMex 7 Segment X51 Config File - Version1.0" & vbCrLf)
+            Dim seen = ClickAnswering(form.BTN_Load_S7D, DialogResult.OK)
+            Assert.Equal("Failed to load the file!" & vbCrLf & "Failed to load the file!", seen.Last())
+            Assert.Equal("old4", form.TB_SignName.Text)
         Finally
             CloseForm(form)
             IO.File.Delete(file)
