@@ -225,15 +225,15 @@ Class C_MakeData
                 Bit(ConfigBits(3)) = True : Bit(ConfigBits(4)) = True : Bit(ConfigBits(5)) = True : Bit(ConfigBits(6)) = False
                 Sign = "U"
             Case 35 'Buchstabe Y
-                Bit(ConfigBits(0)) = False : Bit(ConfigBits(1)) = True : Bit(ConfigBits(2)) = False
-                Bit(ConfigBits(3)) = False : Bit(ConfigBits(4)) = True : Bit(ConfigBits(5)) = True : Bit(ConfigBits(6)) = True
+                Bit(ConfigBits(0)) = False : Bit(ConfigBits(1)) = True : Bit(ConfigBits(2)) = True
+                Bit(ConfigBits(3)) = True : Bit(ConfigBits(4)) = False : Bit(ConfigBits(5)) = True : Bit(ConfigBits(6)) = True
                 Sign = "Y"
         End Select
 
-        ' The point is lit in addition to the character, and the label gets a trailing dot, for
-        ' example "8.".
+        ' The point follows P_OnOff on every call, so a point lit by an earlier call does not stay
+        ' set. A lit point adds a trailing dot to the label, for example "8.".
+        Bit(ConfigBits(7)) = P_OnOff
         If P_OnOff Then
-            Bit(ConfigBits(7)) = True
             Sign = Sign & "."
         End If
 

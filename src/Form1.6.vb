@@ -492,9 +492,9 @@ fehler:
             Case "Y"
                 CBK_SegmentA.Checked = False
                 CBK_SegmentB.Checked = True
-                CBK_SegmentC.Checked = False
-                CBK_SegmentD.Checked = False
-                CBK_SegmentE.Checked = True
+                CBK_SegmentC.Checked = True
+                CBK_SegmentD.Checked = True
+                CBK_SegmentE.Checked = False
                 CBK_SegmentF.Checked = True
                 CBK_SegmentG.Checked = True
             ' A character not listed leaves segments A to G as they were. Only the point and the
@@ -604,9 +604,9 @@ fehler:
 
     End Sub
 
-    'Quit application
+    'Quit application; closing the window saves the config and the signs in Form1_Closing
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        End
+        Me.Close()
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

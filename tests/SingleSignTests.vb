@@ -60,6 +60,8 @@ Public Class SingleSignTests
             Assert.Equal("8", form.TB_SignName.Text)
             form.ComboBox10.SelectedIndex = 2
             Assert.Equal(" 0x7F", form.TextBox1.Text)
+            form.ComboBox8.SelectedItem = "Y"
+            Assert.Equal(" 0x6E", form.TextBox1.Text)
             form.Button16.PerformClick()
             Assert.Equal(" 0x0", form.TextBox1.Text)
             Assert.Equal("", form.TB_SignName.Text)
@@ -126,10 +128,19 @@ Public Class SingleSignTests
             Assert.Equal("//7 segment font table 0 to F and letters. Generated with ""7 Segment X51"" powered by DraroMex.", lines(0))
             Assert.Equal(36, lines.Count(Function(l) l.StartsWith("#define SIGN_NUMBER_") AndAlso l.Contains("_P ")))
             Assert.Equal("#define SIGN_NUMBER_8_P " & vbTab & " 0xFF" & vbTab & "// 8.", lines(10))
-            Assert.Equal("#define SIGN_NUMBER_Y_P " & vbTab & " 0xF2" & vbTab & "// Y.", lines(37))
+            Assert.Equal("#define SIGN_NUMBER_Y_P " & vbTab & " 0xEE" & vbTab & "// Y.", lines(37))
         Finally
             CloseForm(form)
         End Try
+    End Sub
+
+    ' One C_MakeData makes many signs: a point lit for one must not stay lit for the next.
+    <Fact>
+    Public Sub APointLitForOneSignIsNotKeptForTheNext()
+        Dim data As New C_MakeData
+        Dim bits = {0, 1, 2, 3, 4, 5, 6, 7}
+        Assert.Equal("  11111111,", data.Make_Sign_Number_Array(8, bits, 0, New C_ConfigData, False, True))
+        Assert.Equal("  00000110,", data.Make_Sign_Number_Array(1, bits, 0, New C_ConfigData, False, False))
     End Sub
 
     <Fact>

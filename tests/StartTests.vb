@@ -113,7 +113,7 @@ Public Class StartTests
     End Sub
 
     ' Quit ends the whole process, so it runs as the README starts it: mono with the program,
-    ' in its own folder, clicked through xdotool.
+    ' in its own folder, clicked through xdotool. It closes the window, which saves the signs.
     <Fact>
     Public Sub QuitEndsTheProgram()
         Dim exe = New Uri(GetType(Form1).Assembly.CodeBase).LocalPath
@@ -127,6 +127,7 @@ Public Class StartTests
                 Process.Start("xdotool", "mousemove --window " & window & " 976 276 click 1").WaitForExit()
                 Assert.True(program.WaitForExit(20000), "still running")
                 Assert.Equal(0, program.ExitCode)
+                Assert.True(File.Exists(Path.Combine(Path.GetDirectoryName(exe), "7 Segment X51-olddata.s7d")), "signs not saved")
             Finally
                 If Not program.HasExited Then program.Kill()
             End Try
