@@ -285,9 +285,12 @@ Class C_Specific_Sign
                     Dim SignNameFormat As New StringFormat()
                     SignNameFormat.Alignment = StringAlignment.Center
                     Big_Graphic.DrawString(SignName(Index), SignNameFont, Brushes.Black, SignNamePos, SignNameFormat)
+                    SignNameFormat.Dispose()
                 Catch ex As Exception
                 End Try
             Next
+            Big_Graphic.Dispose() : SignNameFont.Dispose()
+            Seg_0.Dispose() : Seg_1.Dispose() : Seg_2.Dispose() : Seg_3.Dispose() : Seg_4.Dispose() : Seg_5.Dispose() : Seg_P.Dispose()
             Return Zeichen_Bitmap
         Catch ex As Exception
         End Try
@@ -295,11 +298,11 @@ Class C_Specific_Sign
 #End Region
 #Region "Save Sign Big Picture"
     Public Function Save_Sign_Big_Picture(ByVal Filename As String)
-        ' EndsWith here is case-sensitive, so ".GIF" or any other extension is written as BMP data
-        ' under the given name.
-        If Filename.EndsWith(".gif") Then
+        ' The extension is compared in any case; any extension other than GIF or PNG is written as
+        ' BMP data under the given name.
+        If Filename.EndsWith(".gif", StringComparison.OrdinalIgnoreCase) Then
             Zeichen_Bitmap.Save(Filename, System.Drawing.Imaging.ImageFormat.Gif)
-        ElseIf Filename.EndsWith(".png") Then
+        ElseIf Filename.EndsWith(".png", StringComparison.OrdinalIgnoreCase) Then
             Zeichen_Bitmap.Save(Filename, System.Drawing.Imaging.ImageFormat.Png)
         Else
             Zeichen_Bitmap.Save(Filename, System.Drawing.Imaging.ImageFormat.Bmp)

@@ -8,6 +8,7 @@ Partial Public Class Form1
 
         Dim Sig$, iPath$
         Dim Load_Olddata As Boolean
+        Dim CfgFile As StreamReader = Nothing
 
         ' While Start is True, PB_Zeichen_Paint exits without drawing, so controls set during
         ' loading do not trigger renders. It is cleared at the end of the method.
@@ -29,7 +30,7 @@ Partial Public Class Form1
             End If
             ' A missing file, or any line that will not convert, throws into the Catch below,
             ' which restores every default.
-            Dim CfgFile As New StreamReader(iPath & "\7 Segment X51-config.spinf", enc)
+            CfgFile = New StreamReader(iPath & "\7 Segment X51-config.spinf", enc)
             If CfgFile.ReadLine = "DraroMex 7 Segment X51 Config File - Version1.0" Then
 
                 ' The order of these ReadLine calls is the file layout. Each line is converted
@@ -98,6 +99,9 @@ Partial Public Class Form1
                 MsgBox("Failed to load the configuration file!")
             End If
         Catch
+            ' A line that will not convert leaves the reader open; it is closed so that closing the
+            ' window can write the config again.
+            If CfgFile IsNot Nothing Then CfgFile.Close()
             CBX_BitPlaceA.SelectedIndex = 0
             CBX_BitPlaceB.SelectedIndex = 1
             CBX_BitPlaceC.SelectedIndex = 2

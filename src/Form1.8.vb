@@ -203,8 +203,8 @@ Partial Public Class Form1
         SFD_SpecificData.Filter = "Specific 7 Segment Data (*.s7d)|*.s7d"
 
         If SFD_SpecificData.ShowDialog = DialogResult.OK Then
-            ' EndsWith is case-sensitive, so a name ending in ".S7D" still gets ".s7d" appended.
-            If Not SFD_SpecificData.FileName.EndsWith(".s7d") Then SFD_SpecificData.FileName = SFD_SpecificData.FileName & ".s7d"
+            ' A name ending in ".s7d" in any case keeps it; any other name gets ".s7d" appended.
+            If Not SFD_SpecificData.FileName.EndsWith(".s7d", StringComparison.OrdinalIgnoreCase) Then SFD_SpecificData.FileName = SFD_SpecificData.FileName & ".s7d"
             ' Files are read back with the same enc in BTN_Load_S7D_Click. Changing it on one side
             ' only makes files written with the other unreadable.
             Dim writer As New IO.StreamWriter(SFD_SpecificData.FileName, False, enc)
@@ -220,9 +220,9 @@ Partial Public Class Form1
         OFD_SpecificData.Filter = "Specific 7 Segment Data (*.s7d)|*.s7d"
 
         If OFD_SpecificData.ShowDialog = DialogResult.OK Then
-            ' A picked name without the extension gets it appended before opening, so the reader
-            ' opens the extended path, not the one picked.
-            If Not OFD_SpecificData.FileName.EndsWith(".s7d") Then OFD_SpecificData.FileName = OFD_SpecificData.FileName & ".s7d"
+            ' A picked name without the extension (in any case) gets it appended before opening, so
+            ' the reader opens the extended path, not the one picked.
+            If Not OFD_SpecificData.FileName.EndsWith(".s7d", StringComparison.OrdinalIgnoreCase) Then OFD_SpecificData.FileName = OFD_SpecificData.FileName & ".s7d"
             Dim writer As New IO.StreamReader(OFD_SpecificData.FileName, enc)
             Specific_Data.Load_Sign_Data(writer)
             writer.Close()
@@ -345,6 +345,7 @@ Partial Public Class Form1
         ' Now is formatted in the current culture, so the printed date format follows the system
         ' settings.
         printGraphics.DrawString(CStr(Now), arialFont, Brushes.Black, 50, 500)
+        arialFont.Dispose()
 
     End Sub
 
