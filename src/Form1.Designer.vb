@@ -1,6 +1,8 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
+#Region " Windows Form Designer generated code "
+
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Form1))
@@ -795,4 +797,7 @@ Partial Public Class Form1
         Me.ResumeLayout(False)
 
     End Sub
+
+#End Region
+
 End Class
