@@ -38,7 +38,7 @@ Class C_Specific_Sign
             Dim Seg_3 As New Pen(Color.Red, 9)
             Dim Seg_4 As New Pen(Color.Red, 9)
             Dim Seg_5 As New Pen(Color.Red, 9)
-            Dim Seg_P As New Pen(Color.Red, 9)
+            Dim Seg_6 As New Pen(Color.Red, 9)
             Dim LedP_PenColor As New Object
             Seg_0.StartCap = Drawing2D.LineCap.Triangle
             Seg_1.StartCap = Drawing2D.LineCap.Triangle
@@ -46,14 +46,14 @@ Class C_Specific_Sign
             Seg_3.StartCap = Drawing2D.LineCap.Triangle
             Seg_4.StartCap = Drawing2D.LineCap.Triangle
             Seg_5.StartCap = Drawing2D.LineCap.Triangle
-            Seg_P.StartCap = Drawing2D.LineCap.Triangle
+            Seg_6.StartCap = Drawing2D.LineCap.Triangle
             Seg_0.EndCap = Drawing2D.LineCap.Triangle
             Seg_1.EndCap = Drawing2D.LineCap.Triangle
             Seg_2.EndCap = Drawing2D.LineCap.Triangle
             Seg_3.EndCap = Drawing2D.LineCap.Triangle
             Seg_4.EndCap = Drawing2D.LineCap.Triangle
             Seg_5.EndCap = Drawing2D.LineCap.Triangle
-            Seg_P.EndCap = Drawing2D.LineCap.Triangle
+            Seg_6.EndCap = Drawing2D.LineCap.Triangle
             Dim Signversatz_Big As Object = CType(10 / Faktor, Integer) + (41 * Anzeige_Nummer)
             Dim SignNameFont As New Font("Arial", 12, FontStyle.Regular, GraphicsUnit.Pixel)
             'Designeinstellungen
@@ -258,13 +258,13 @@ Class C_Specific_Sign
 
                     ' Segment7
                     If AnzeigePen(Index, 6) = True Then
-                        Seg_P.Color = Drawing_Color_PenON
+                        Seg_6.Color = Drawing_Color_PenON
                     Else
-                        Seg_P.Color = Drawing_Color_PenOFF
+                        Seg_6.Color = Drawing_Color_PenOFF
                     End If
                     ' The middle stroke has fractional ends that are rounded only after scaling.
                     ' With Faktor 2 and offset 10, the left end is 2 × 20.1 = 40.2, drawn at 40.
-                    Big_Graphic.DrawLine(Seg_P, CType(Faktor * (Signversatz_Big + 10.1), Integer), Faktor * 33, CType(Faktor * (Signversatz_Big + 28.9), Integer), Faktor * 33)
+                    Big_Graphic.DrawLine(Seg_6, CType(Faktor * (Signversatz_Big + 10.1), Integer), Faktor * 33, CType(Faktor * (Signversatz_Big + 28.9), Integer), Faktor * 33)
 
                     ' Punkt
                     If Without_P = True Then
@@ -290,7 +290,7 @@ Class C_Specific_Sign
                 End Try
             Next
             Big_Graphic.Dispose() : SignNameFont.Dispose()
-            Seg_0.Dispose() : Seg_1.Dispose() : Seg_2.Dispose() : Seg_3.Dispose() : Seg_4.Dispose() : Seg_5.Dispose() : Seg_P.Dispose()
+            Seg_0.Dispose() : Seg_1.Dispose() : Seg_2.Dispose() : Seg_3.Dispose() : Seg_4.Dispose() : Seg_5.Dispose() : Seg_6.Dispose()
             Return Zeichen_Bitmap
         Catch ex As Exception
         End Try
@@ -347,10 +347,10 @@ Class C_Specific_Sign
                     ' A caption that contains a tab shifts every later field, so captions must be
                     ' tab-free for the file to reload. Field 0 is the label and is ignored. The
                     ' trailing tab adds an empty last field.
-                    Dim Dateiname_Sign As String() = file.ReadLine.Split(CType("" & Chr(9), Char))
-                    SignName(Sign_Number) = Dateiname_Sign(1)
+                    Dim Sign_Fields As String() = file.ReadLine.Split(CType("" & Chr(9), Char))
+                    SignName(Sign_Number) = Sign_Fields(1)
                     For Segment_Number As Object = 0 To 7
-                        AnzeigePen(Sign_Number, Segment_Number) = CBool(Dateiname_Sign(Segment_Number + 2))
+                        AnzeigePen(Sign_Number, Segment_Number) = CBool(Sign_Fields(Segment_Number + 2))
                     Next
                 Next
             Else

@@ -223,9 +223,9 @@ Partial Public Class Form1
             ' A picked name without the extension (in any case) gets it appended before opening, so
             ' the reader opens the extended path, not the one picked.
             If Not OFD_SpecificData.FileName.EndsWith(".s7d", StringComparison.OrdinalIgnoreCase) Then OFD_SpecificData.FileName = OFD_SpecificData.FileName & ".s7d"
-            Dim writer As New IO.StreamReader(OFD_SpecificData.FileName, enc)
-            Specific_Data.Load_Sign_Data(writer)
-            writer.Close()
+            Dim reader As New IO.StreamReader(OFD_SpecificData.FileName, enc)
+            Specific_Data.Load_Sign_Data(reader)
+            reader.Close()
         End If
         ' This runs even when the dialog is cancelled, so the current display is reloaded from
         ' Specific_Data either way.
@@ -298,13 +298,13 @@ Partial Public Class Form1
         Make_Data()
     End Sub
 
-    Private Sub CheckBox8_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBK_ArrayData.CheckedChanged
+    Private Sub CBK_ArrayData_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBK_ArrayData.CheckedChanged
         ' The setting is stored first; the output is only cleared, not regenerated here.
         set_text_to_data()
         TB_DataOutput.Clear()
     End Sub
 
-    Private Sub CKB_P_ON_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBK_P_ON.CheckedChanged
+    Private Sub CBK_P_ON_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBK_P_ON.CheckedChanged
         ' Change_Display brackets the copy to CBK_SegmentP; Make_Data then runs once with the new
         ' point state.
         Change_Display = True
@@ -323,7 +323,7 @@ Partial Public Class Form1
         TB_DataOutput.Clear()
     End Sub
 
-    Private Sub BTN_Print_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_Print.Click
+    Private Sub BTN_Print_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_Print.Click
         With PrintDialog1
             .Document = PD_Zeichen
             .AllowSomePages = True

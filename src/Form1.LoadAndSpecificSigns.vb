@@ -6,7 +6,7 @@ Partial Public Class Form1
 #Region "Form1 Routinen"
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim Sig$, iPath$
+        Dim exe_name$, iPath$
         Dim Load_Olddata As Boolean
         Dim CfgFile As StreamReader = Nothing
 
@@ -18,8 +18,8 @@ Partial Public Class Form1
         Sign_Config_ASM_C_BAT_AVR(1) = New C_ConfigData()
         Sign_Config_ASM_C_BAT_AVR(2) = New C_ConfigData()
 
-        Sig = System.Reflection.Assembly.GetExecutingAssembly().Location
-        iPath = System.IO.Path.GetDirectoryName(Sig)
+        exe_name = System.Reflection.Assembly.GetExecutingAssembly().Location
+        iPath = System.IO.Path.GetDirectoryName(exe_name)
 
         Try
             ' Renames a .inf config to .spinf only when no .spinf exists yet. File.Delete does

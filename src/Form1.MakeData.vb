@@ -56,9 +56,7 @@ Partial Public Class Form1
         End If
         Dim BitArray() As Integer
         Dim i As Byte
-        Dim j As Byte
-        Dim I2 As Byte
-        Dim S2 As String
+        Dim Define_Name As String
         ' Ascii(35) holds indices 0..35. Index i here must be the same sign as index i in
         ' Make_Sign_Number_List. Both "g" and "G" occur, which stays distinct because C names are
         ' case-sensitive.
@@ -139,8 +137,8 @@ Partial Public Class Form1
                 TB_DataOutput.Text = CommentSign.Text + comSign + "Generated with ""7 Segment X51"" powered by DraroMex." + vbCrLf + _
                 "DISPLAY_7SEG_Number_Tab: "
 
-                For j = 0 To [goTo]
-                    TB_DataOutput.Text += vbCrLf + Data.Make_Sign_Number_List(j, BitArray, ComboBox11.SelectedIndex, Sign_Config_ASM_C_BAT_AVR(ComboBox10.SelectedIndex), InvertCheck.Checked, CBK_P_OnOff.Checked)
+                For i = 0 To [goTo]
+                    TB_DataOutput.Text += vbCrLf + Data.Make_Sign_Number_List(i, BitArray, ComboBox11.SelectedIndex, Sign_Config_ASM_C_BAT_AVR(ComboBox10.SelectedIndex), InvertCheck.Checked, CBK_P_OnOff.Checked)
                 Next
                 ' Only index 1 strips trailing commas, and only those that are the very last
                 ' characters of the text.
@@ -148,15 +146,15 @@ Partial Public Class Form1
             ElseIf ComboBox10.SelectedIndex = 2 Then
                 TB_DataOutput.Text = CommentSign.Text + comSign + "Generated with ""7 Segment X51"" powered by DraroMex." + vbCrLf + _
                 CommentSign.Text + "DISPLAY_7SEG_Number_Tab: "
-                For I2 = 0 To [goTo]
+                For i = 0 To [goTo]
                     If CBK_P_OnOff.Checked = True Then
                         ' With the point enabled every name gets "_P", e.g. index 10 becomes
                         ' SIGN_NUMBER_A_P.
-                        S2 = Ascii(I2) + "_P"
+                        Define_Name = Ascii(i) + "_P"
                     Else
-                        S2 = Ascii(I2)
+                        Define_Name = Ascii(i)
                     End If
-                    TB_DataOutput.Text += vbCrLf + "#define SIGN_NUMBER_" + S2 + Data.Make_Sign_Number_List(I2, BitArray, ComboBox11.SelectedIndex, Sign_Config_ASM_C_BAT_AVR(ComboBox10.SelectedIndex), InvertCheck.Checked, CBK_P_OnOff.Checked)
+                    TB_DataOutput.Text += vbCrLf + "#define SIGN_NUMBER_" + Define_Name + Data.Make_Sign_Number_List(i, BitArray, ComboBox11.SelectedIndex, Sign_Config_ASM_C_BAT_AVR(ComboBox10.SelectedIndex), InvertCheck.Checked, CBK_P_OnOff.Checked)
                 Next
 
                 TB_DataOutput.Text = TB_DataOutput.Text.TrimEnd(",")
@@ -169,9 +167,7 @@ Partial Public Class Form1
     Private Sub BTN_Make_Speci_Data_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTN_Make_Speci_Data.Click
         Dim data As New C_MakeData
         Dim I As Byte
-        Dim I2 As Byte
-        Dim I3 As Byte
-        Dim S2 As String
+        Dim Define_Name As String
         TB_DataOutput.Text = CommentSign.Text + "7 segment specific font table. Generated with ""7 Segment X51"" powered by DraroMex."
         ' The generated #define names come straight from user sign names, so duplicates or missing
         ' names are left for the compiler to report.
@@ -197,26 +193,26 @@ Partial Public Class Form1
                 Next
             ElseIf ComboBox10.SelectedIndex = 1 Then
                 TB_DataOutput.Text += vbCrLf + "DISPLAY_7SEG_Specific_Tab: "
-                For I2 = 1 To 8
-                    Set_Data_Bits(data, I2)
-                    TB_DataOutput.Text += vbCrLf + data.Make_Sign_for_List(Specific_Data.SignName(I2), ComboBox11.SelectedIndex, Sign_Config_ASM_C_BAT_AVR(ComboBox10.SelectedIndex), InvertCheck.Checked)
+                For I = 1 To 8
+                    Set_Data_Bits(data, I)
+                    TB_DataOutput.Text += vbCrLf + data.Make_Sign_for_List(Specific_Data.SignName(I), ComboBox11.SelectedIndex, Sign_Config_ASM_C_BAT_AVR(ComboBox10.SelectedIndex), InvertCheck.Checked)
                 Next
                 TB_DataOutput.Text = TB_DataOutput.Text.TrimEnd(",")
             ElseIf ComboBox10.SelectedIndex = 2 Then
                 TB_DataOutput.Text += vbCrLf + CommentSign.Text + "DISPLAY_7SEG_Specific_Tab: "
-                For I3 = 1 To 8
-                    Set_Data_Bits(data, I3)
+                For I = 1 To 8
+                    Set_Data_Bits(data, I)
 
                     ' For strings, "<> Nothing" is also False for "", so an empty name gets
                     ' "!NONAME!" as well.
-                    If Specific_Data.SignName(I3) <> Nothing Then
+                    If Specific_Data.SignName(I) <> Nothing Then
                         ' Example: "deg c." becomes "DEG_C_P", which gives "#define SIGN_DEG_C_P".
-                        S2 = Specific_Data.SignName(I3).ToUpper.Replace(" ", "_").Replace(".", "_P")
+                        Define_Name = Specific_Data.SignName(I).ToUpper.Replace(" ", "_").Replace(".", "_P")
                     Else
-                        S2 = "!NONAME!"
+                        Define_Name = "!NONAME!"
                     End If
 
-                    TB_DataOutput.Text += vbCrLf + "#define " + "SIGN_" + S2 + data.Make_Sign_for_List(Specific_Data.SignName(I3), ComboBox11.SelectedIndex, Sign_Config_ASM_C_BAT_AVR(ComboBox10.SelectedIndex), InvertCheck.Checked)
+                    TB_DataOutput.Text += vbCrLf + "#define " + "SIGN_" + Define_Name + data.Make_Sign_for_List(Specific_Data.SignName(I), ComboBox11.SelectedIndex, Sign_Config_ASM_C_BAT_AVR(ComboBox10.SelectedIndex), InvertCheck.Checked)
                 Next
                 TB_DataOutput.Text = TB_DataOutput.Text.TrimEnd(",")
             End If

@@ -12,7 +12,7 @@ Partial Public Class Form1
     Private Function IndexData_Controll(ByVal make As Boolean) As Boolean
         On Error GoTo fehler
         Dim doppelt As Boolean
-        Dim jj As Object
+        Dim i As Object
         Dim tmp_data(7) As Byte
 
         ' While Start is True, as it is during closing, no check runs and the False result keeps
@@ -43,57 +43,57 @@ Partial Public Class Form1
         ' Each combo is compared with all eight slots except its own, so both sides of a clash are
         ' flagged. Example: with A and D both on index 3, LBL_BitPlaceA and LBL_BitPlaceD show
         ' "<-" and the other six labels stay "OK".
-        For jj = 0 To 7
-            If ((tmp_data(CInt(jj)) = CBX_BitPlaceA.SelectedIndex) And (jj <> 0)) Then
+        For i = 0 To 7
+            If ((tmp_data(CInt(i)) = CBX_BitPlaceA.SelectedIndex) And (i <> 0)) Then
                 LBL_BitPlaceA.Text = "<-"
                 GP_MakaDataTable.Enabled = False
                 doppelt = True
 
             End If
 
-            If ((tmp_data(CInt(jj)) = CBX_BitPlaceB.SelectedIndex) And (jj <> 1)) Then
+            If ((tmp_data(CInt(i)) = CBX_BitPlaceB.SelectedIndex) And (i <> 1)) Then
                 LBL_BitPlaceB.Text = "<-"
                 GP_MakaDataTable.Enabled = False
                 doppelt = True
 
             End If
 
-            If ((tmp_data(CInt(jj)) = CBX_BitPlaceC.SelectedIndex) And (jj <> 2)) Then
+            If ((tmp_data(CInt(i)) = CBX_BitPlaceC.SelectedIndex) And (i <> 2)) Then
                 LBL_BitPlaceC.Text = "<-"
                 GP_MakaDataTable.Enabled = False
                 doppelt = True
 
             End If
 
-            If ((tmp_data(CInt(jj)) = CBX_BitPlaceD.SelectedIndex) And (jj <> 3)) Then
+            If ((tmp_data(CInt(i)) = CBX_BitPlaceD.SelectedIndex) And (i <> 3)) Then
                 LBL_BitPlaceD.Text = "<-"
                 GP_MakaDataTable.Enabled = False
                 doppelt = True
 
             End If
 
-            If ((tmp_data(CInt(jj)) = CBX_BitPlaceE.SelectedIndex) And (jj <> 4)) Then
+            If ((tmp_data(CInt(i)) = CBX_BitPlaceE.SelectedIndex) And (i <> 4)) Then
                 LBL_BitPlaceE.Text = "<-"
                 GP_MakaDataTable.Enabled = False
                 doppelt = True
 
             End If
 
-            If ((tmp_data(CInt(jj)) = CBX_BitPlaceF.SelectedIndex) And (jj <> 5)) Then
+            If ((tmp_data(CInt(i)) = CBX_BitPlaceF.SelectedIndex) And (i <> 5)) Then
                 LBL_BitPlaceF.Text = "<-"
                 GP_MakaDataTable.Enabled = False
                 doppelt = True
 
             End If
 
-            If ((tmp_data(CInt(jj)) = CBX_BitPlaceG.SelectedIndex) And (jj <> 6)) Then
+            If ((tmp_data(CInt(i)) = CBX_BitPlaceG.SelectedIndex) And (i <> 6)) Then
                 LBL_BitPlaceG.Text = "<-"
                 GP_MakaDataTable.Enabled = False
                 doppelt = True
 
             End If
 
-            If ((tmp_data(CInt(jj)) = CBX_BitPlaceP.SelectedIndex) And (jj <> 7)) Then
+            If ((tmp_data(CInt(i)) = CBX_BitPlaceP.SelectedIndex) And (i <> 7)) Then
                 LBL_BitPlaceP.Text = "<-"
                 GP_MakaDataTable.Enabled = False
                 doppelt = True
@@ -116,7 +116,7 @@ fehler:
     ''' Lit segments show red and dark ones show rosy brown. The same rule applies in all eight
     ''' segment handlers.
     ''' </summary>
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBK_SegmentA.CheckedChanged
+    Private Sub CBK_SegmentA_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBK_SegmentA.CheckedChanged
         If CBK_SegmentA.Checked = True Then
             CBK_SegmentA.BackColor = Color.Red
         Else
@@ -531,48 +531,48 @@ fehler:
     ''' Data is rebuilt only when every bit position is unique. On a clash the generated output is
     ''' left as it was.
     ''' </summary>
-    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBX_BitPlaceA.SelectedIndexChanged
+    Private Sub CBX_BitPlaceA_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBX_BitPlaceA.SelectedIndexChanged
         If IndexData_Controll(False) = True Then
             Make_Data()
         End If
 
     End Sub
 
-    Private Sub ComboBox2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBX_BitPlaceB.SelectedIndexChanged
+    Private Sub CBX_BitPlaceB_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBX_BitPlaceB.SelectedIndexChanged
         If IndexData_Controll(False) = True Then
             Make_Data()
         End If
 
     End Sub
 
-    Private Sub ComboBox3_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBX_BitPlaceC.SelectedIndexChanged
+    Private Sub CBX_BitPlaceC_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBX_BitPlaceC.SelectedIndexChanged
         If IndexData_Controll(False) = True Then
             Make_Data()
         End If
 
     End Sub
 
-    Private Sub ComboBox4_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBX_BitPlaceD.SelectedIndexChanged
+    Private Sub CBX_BitPlaceD_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBX_BitPlaceD.SelectedIndexChanged
         If IndexData_Controll(False) = True Then
             Make_Data()
         End If
 
     End Sub
 
-    Private Sub ComboBox5_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBX_BitPlaceE.SelectedIndexChanged
+    Private Sub CBX_BitPlaceE_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBX_BitPlaceE.SelectedIndexChanged
         If IndexData_Controll(False) = True Then
             Make_Data()
         End If
     End Sub
 
-    Private Sub ComboBox6_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBX_BitPlaceF.SelectedIndexChanged
+    Private Sub CBX_BitPlaceF_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBX_BitPlaceF.SelectedIndexChanged
         If IndexData_Controll(False) = True Then
             Make_Data()
         End If
 
     End Sub
 
-    Private Sub ComboBox7_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBX_BitPlaceG.SelectedIndexChanged
+    Private Sub CBX_BitPlaceG_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBX_BitPlaceG.SelectedIndexChanged
         If IndexData_Controll(False) = True Then
             Make_Data()
         End If
@@ -634,7 +634,7 @@ fehler:
     Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         Dim dateipfad As String
         Dim exe_name As String
-        Dim jjjj As Object
+        Dim i As Object
         Dim Sign_File As StreamWriter
         Dim exc As Exception
         ' Start is set before saving, so control events fired while the form shuts down skip
@@ -665,8 +665,8 @@ fehler:
             Sign_File.WriteLine(InvertCheck.Checked)
             ' No entry count is written, so reading back depends on the array having the same
             ' length it had when saved.
-            For jjjj = 0 To Sign_Config_ASM_C_BAT_AVR.Length - 1
-                Sign_Config_ASM_C_BAT_AVR(CInt(jjjj)).Save_Data(Sign_File)
+            For i = 0 To Sign_Config_ASM_C_BAT_AVR.Length - 1
+                Sign_Config_ASM_C_BAT_AVR(CInt(i)).Save_Data(Sign_File)
             Next
             Sign_File.WriteLine(ComboBox9.SelectedIndex)
             Sign_File.WriteLine(ComboBox10.SelectedIndex)
