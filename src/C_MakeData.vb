@@ -34,14 +34,14 @@ Class C_MakeData
         ' CShort(True) is -1 in Visual Basic, so ToString gives "-1" and TrimStart("-") leaves
         ' "1". False gives "0". Bit(7) comes first, so it is the leftmost, most significant digit
         ' of the 8-character string.
-        Bin_String = CShort((Bit(7))).ToString.TrimStart("-") _
-                     & CShort((Bit(6))).ToString.TrimStart("-") _
-                     & CShort((Bit(5))).ToString.TrimStart("-") _
-                     & CShort((Bit(4))).ToString.TrimStart("-") _
-                     & CShort((Bit(3))).ToString.TrimStart("-") _
-                     & CShort((Bit(2))).ToString.TrimStart("-") _
-                     & CShort((Bit(1))).ToString.TrimStart("-") _
-                     & CShort((Bit(0))).ToString.TrimStart("-")
+        Bin_String = CShort(Bit(7)).ToString.TrimStart("-") _
+                     & CShort(Bit(6)).ToString.TrimStart("-") _
+                     & CShort(Bit(5)).ToString.TrimStart("-") _
+                     & CShort(Bit(4)).ToString.TrimStart("-") _
+                     & CShort(Bit(3)).ToString.TrimStart("-") _
+                     & CShort(Bit(2)).ToString.TrimStart("-") _
+                     & CShort(Bit(1)).ToString.TrimStart("-") _
+                     & CShort(Bit(0)).ToString.TrimStart("-")
 
         If BinDecHex = Bin Then
             Output = " " & Config.Bin.Front & InvertYN(Bin_String, Invert) & Config.Bin.Back

@@ -39,7 +39,7 @@ Class C_Specific_Sign
             Dim Seg_4 As New Pen(Color.Red, 9)
             Dim Seg_5 As New Pen(Color.Red, 9)
             Dim Seg_6 As New Pen(Color.Red, 9)
-            Dim LedP_PenColor As New Object
+            Dim LedP_PenColor As Brush
             Seg_0.StartCap = Drawing2D.LineCap.Triangle
             Seg_1.StartCap = Drawing2D.LineCap.Triangle
             Seg_2.StartCap = Drawing2D.LineCap.Triangle
@@ -54,7 +54,7 @@ Class C_Specific_Sign
             Seg_4.EndCap = Drawing2D.LineCap.Triangle
             Seg_5.EndCap = Drawing2D.LineCap.Triangle
             Seg_6.EndCap = Drawing2D.LineCap.Triangle
-            Dim Signversatz_Big As Object = CType(10 / Faktor, Integer) + (41 * Anzeige_Nummer)
+            Dim Signversatz_Big As Integer = CType(10 / Faktor, Integer) + (41 * Anzeige_Nummer)
             Dim SignNameFont As New Font("Arial", 12, FontStyle.Regular, GraphicsUnit.Pixel)
             'Designeinstellungen
             Dim Drawing_Color_PenON_Brush As Brush
@@ -193,7 +193,7 @@ Class C_Specific_Sign
             AnzeigePen(Anzeige_Nummer, 6) = SignSeg7
             AnzeigePen(Anzeige_Nummer, 7) = SignSegP
 
-            For Index As Object = 1 To 8
+            For Index As Integer = 1 To 8
                 ' Each character box starts 41 units after the previous one, and all positions are
                 ' scaled by Faktor. With Faktor 3, CType(10 / 3) is 3, so character 8 starts at 3
                 ' + 287 = 290. Times 3 that is 870, and its 117-pixel box ends at 987, inside the
@@ -204,7 +204,7 @@ Class C_Specific_Sign
                 ' row is still drawn.
                 Try
                     ' Lücke
-                    Big_Graphic.FillRectangle(Drawing_Color_Background_Transparent, CType(Faktor * Signversatz_Big, Object), CType(Faktor * 3, Object), CType(Faktor * 39, Object), CType(Faktor * 60, Object))
+                    Big_Graphic.FillRectangle(Drawing_Color_Background_Transparent, Faktor * Signversatz_Big, Faktor * 3, Faktor * 39, Faktor * 60)
 
                     ' Segment1
                     If AnzeigePen(Index, 0) = True Then
@@ -212,7 +212,7 @@ Class C_Specific_Sign
                     Else
                         Seg_0.Color = Drawing_Color_PenOFF
                     End If
-                    Big_Graphic.DrawLine(Seg_0, CType(Faktor * (Signversatz_Big + 14), Object), CType(Faktor * 15, Object), CType(Faktor * (Signversatz_Big + 31), Object), CType(Faktor * 15, Object))
+                    Big_Graphic.DrawLine(Seg_0, Faktor * (Signversatz_Big + 14), Faktor * 15, Faktor * (Signversatz_Big + 31), Faktor * 15)
 
                     ' Segment2
                     If AnzeigePen(Index, 1) = True Then
@@ -222,7 +222,7 @@ Class C_Specific_Sign
                     End If
                     ' The right-hand strokes lose 2 in x from top to bottom, and the left-hand
                     ' ones do the same, which gives each digit its slant.
-                    Big_Graphic.DrawLine(Seg_1, CType(Faktor * (Signversatz_Big + 32), Object), CType(Faktor * 16, Object), CType(Faktor * (Signversatz_Big + 30), Object), CType(Faktor * 31, Object))
+                    Big_Graphic.DrawLine(Seg_1, Faktor * (Signversatz_Big + 32), Faktor * 16, Faktor * (Signversatz_Big + 30), Faktor * 31)
 
                     ' Segment3
                     If AnzeigePen(Index, 2) = True Then
@@ -230,7 +230,7 @@ Class C_Specific_Sign
                     Else
                         Seg_2.Color = Drawing_Color_PenOFF
                     End If
-                    Big_Graphic.DrawLine(Seg_2, CType(Faktor * (Signversatz_Big + 29), Object), CType(Faktor * 35, Object), CType(Faktor * (Signversatz_Big + 27), Object), CType(Faktor * 49, Object))
+                    Big_Graphic.DrawLine(Seg_2, Faktor * (Signversatz_Big + 29), Faktor * 35, Faktor * (Signversatz_Big + 27), Faktor * 49)
 
                     ' Segment4
                     If AnzeigePen(Index, 3) = True Then
@@ -238,7 +238,7 @@ Class C_Specific_Sign
                     Else
                         Seg_3.Color = Drawing_Color_PenOFF
                     End If
-                    Big_Graphic.DrawLine(Seg_3, CType(Faktor * (Signversatz_Big + 8), Object), CType(Faktor * 51, Object), CType(Faktor * (Signversatz_Big + 26), Object), CType(Faktor * 51, Object))
+                    Big_Graphic.DrawLine(Seg_3, Faktor * (Signversatz_Big + 8), Faktor * 51, Faktor * (Signversatz_Big + 26), Faktor * 51)
 
                     ' Segment5
                     If AnzeigePen(Index, 4) = True Then
@@ -246,7 +246,7 @@ Class C_Specific_Sign
                     Else
                         Seg_4.Color = Drawing_Color_PenOFF
                     End If
-                    Big_Graphic.DrawLine(Seg_4, CType(Faktor * (Signversatz_Big + 9), Object), CType(Faktor * 35, Object), CType(Faktor * (Signversatz_Big + 7), Object), CType(Faktor * 49, Object))
+                    Big_Graphic.DrawLine(Seg_4, Faktor * (Signversatz_Big + 9), Faktor * 35, Faktor * (Signversatz_Big + 7), Faktor * 49)
 
                     ' Segment6
                     If AnzeigePen(Index, 5) = True Then
@@ -254,7 +254,7 @@ Class C_Specific_Sign
                     Else
                         Seg_5.Color = Drawing_Color_PenOFF
                     End If
-                    Big_Graphic.DrawLine(Seg_5, CType(Faktor * (Signversatz_Big + 12), Object), CType(Faktor * 16, Object), CType(Faktor * (Signversatz_Big + 10), Object), CType(Faktor * 31, Object))
+                    Big_Graphic.DrawLine(Seg_5, Faktor * (Signversatz_Big + 12), Faktor * 16, Faktor * (Signversatz_Big + 10), Faktor * 31)
 
                     ' Segment7
                     If AnzeigePen(Index, 6) = True Then
@@ -280,7 +280,7 @@ Class C_Specific_Sign
                     End If
                     ' The point diameter of 13, the pen width of 9 and the 14-pixel caption height
                     ' are fixed pixels and do not grow with Faktor.
-                    Big_Graphic.FillEllipse(LedP_PenColor, CType(Faktor * (Signversatz_Big + 32), Object), CType(Faktor * 52, Object), 13, 13)
+                    Big_Graphic.FillEllipse(LedP_PenColor, Faktor * (Signversatz_Big + 32), Faktor * 52, 13, 13)
                     Dim SignNamePos As New RectangleF(Faktor * Signversatz_Big, Faktor * 65, Faktor * 39, 14)
                     Dim SignNameFormat As New StringFormat()
                     SignNameFormat.Alignment = StringAlignment.Center
@@ -315,7 +315,7 @@ Class C_Specific_Sign
             Dim GraphicToPrint As Graphics = Print.Graphics
             ' The bitmap is drawn at its own size from the top-left of the margins, and everything
             ' goes on a single page.
-            GraphicToPrint.DrawImageUnscaled(CType(Zeichen_Bitmap, Image), CInt(Print.MarginBounds.X), CInt(Print.MarginBounds.Y))
+            GraphicToPrint.DrawImageUnscaled(Zeichen_Bitmap, Print.MarginBounds.X, Print.MarginBounds.Y)
             Print.HasMorePages = False
         Catch
         End Try
@@ -334,8 +334,8 @@ Class C_Specific_Sign
             If Lies_String = File_Identifier_Text_V10 Then
                 ' In the Version1.0 layout, each character has eight lines of segment values
                 ' followed by a caption line.
-                For Sign_Number As Object = 1 To 8
-                    For Segment_Number As Object = 0 To 7
+                For Sign_Number As Integer = 1 To 8
+                    For Segment_Number As Integer = 0 To 7
                         ' The line text is converted to Boolean on assignment, so it must read
                         ' "True", "False" or a number; anything else throws.
                         AnzeigePen(Sign_Number, Segment_Number) = file.ReadLine
@@ -343,13 +343,13 @@ Class C_Specific_Sign
                     SignName(Sign_Number) = file.ReadLine
                 Next
             ElseIf Lies_String = File_Identifier_Text_V11 Then
-                For Sign_Number As Object = 1 To 8
+                For Sign_Number As Integer = 1 To 8
                     ' A caption that contains a tab shifts every later field, so captions must be
                     ' tab-free for the file to reload. Field 0 is the label and is ignored. The
                     ' trailing tab adds an empty last field.
-                    Dim Sign_Fields As String() = file.ReadLine.Split(CType("" & Chr(9), Char))
+                    Dim Sign_Fields As String() = file.ReadLine.Split(Chr(9))
                     SignName(Sign_Number) = Sign_Fields(1)
-                    For Segment_Number As Object = 0 To 7
+                    For Segment_Number As Integer = 0 To 7
                         AnzeigePen(Sign_Number, Segment_Number) = CBool(Sign_Fields(Segment_Number + 2))
                     Next
                 Next
@@ -367,11 +367,11 @@ Class C_Specific_Sign
     ''' </summary>
     Public Function Save_Sign_Data(ByVal file As System.IO.StreamWriter)
         file.WriteLine("DraroMex 7 Segment X51 Data File (S7D) - Version1.1")
-        For Sign_Number As Object = 1 To 8
+        For Sign_Number As Integer = 1 To 8
             ' This writes one Version1.1 line: label, caption, then the eight flags, each followed
             ' by a tab. CStr gives "True" or "False", which CBool reads back on load.
             file.Write("Specificdata" & Sign_Number & ":" & Chr(9) & SignName(Sign_Number) & Chr(9))
-            For Segment_Number As Object = 0 To 7
+            For Segment_Number As Integer = 0 To 7
                 file.Write(CStr(AnzeigePen(Sign_Number, Segment_Number)) & Chr(9))
             Next
             file.Write(Chr(13) & Chr(10))

@@ -225,7 +225,7 @@ Partial Public Class Form1
     ''' Data is late-bound (Object), so Make_Sign_for_Array and Bit are resolved only at run time.
     ''' </summary>
     Public Function Make_Data_Specific_Array(ByRef Data As Object, ByVal DataByte As String, ByVal endSign As String)
-        Dim i As Object
+        Dim i As Integer
         For i = 1 To 8
             ' "= Nothing" is also True for an empty string, so blank names are listed as "!no
             ' name!".
@@ -257,7 +257,7 @@ Partial Public Class Form1
         Dim BitArray() As Integer = {CBX_BitPlaceA.SelectedIndex, CBX_BitPlaceB.SelectedIndex, CBX_BitPlaceC.SelectedIndex, CBX_BitPlaceD.SelectedIndex, _
                                           CBX_BitPlaceE.SelectedIndex, CBX_BitPlaceF.SelectedIndex, CBX_BitPlaceG.SelectedIndex, CBX_BitPlaceP.SelectedIndex}
 
-        Dim i As Object
+        Dim i As Integer
         For i = 0 To gotoEnd
             TB_DataOutput.Text += AsciiChar(i) + " , "
         Next

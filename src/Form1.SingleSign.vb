@@ -12,7 +12,7 @@ Partial Public Class Form1
     Private Function IndexData_Controll(ByVal make As Boolean) As Boolean
         On Error GoTo fehler
         Dim doppelt As Boolean
-        Dim i As Object
+        Dim i As Integer
         Dim tmp_data(7) As Byte
 
         ' While Start is True, as it is during closing, no check runs and the False result keeps
@@ -44,56 +44,56 @@ Partial Public Class Form1
         ' flagged. Example: with A and D both on index 3, LBL_BitPlaceA and LBL_BitPlaceD show
         ' "<-" and the other six labels stay "OK".
         For i = 0 To 7
-            If ((tmp_data(CInt(i)) = CBX_BitPlaceA.SelectedIndex) And (i <> 0)) Then
+            If ((tmp_data(i) = CBX_BitPlaceA.SelectedIndex) And (i <> 0)) Then
                 LBL_BitPlaceA.Text = "<-"
                 GP_MakaDataTable.Enabled = False
                 doppelt = True
 
             End If
 
-            If ((tmp_data(CInt(i)) = CBX_BitPlaceB.SelectedIndex) And (i <> 1)) Then
+            If ((tmp_data(i) = CBX_BitPlaceB.SelectedIndex) And (i <> 1)) Then
                 LBL_BitPlaceB.Text = "<-"
                 GP_MakaDataTable.Enabled = False
                 doppelt = True
 
             End If
 
-            If ((tmp_data(CInt(i)) = CBX_BitPlaceC.SelectedIndex) And (i <> 2)) Then
+            If ((tmp_data(i) = CBX_BitPlaceC.SelectedIndex) And (i <> 2)) Then
                 LBL_BitPlaceC.Text = "<-"
                 GP_MakaDataTable.Enabled = False
                 doppelt = True
 
             End If
 
-            If ((tmp_data(CInt(i)) = CBX_BitPlaceD.SelectedIndex) And (i <> 3)) Then
+            If ((tmp_data(i) = CBX_BitPlaceD.SelectedIndex) And (i <> 3)) Then
                 LBL_BitPlaceD.Text = "<-"
                 GP_MakaDataTable.Enabled = False
                 doppelt = True
 
             End If
 
-            If ((tmp_data(CInt(i)) = CBX_BitPlaceE.SelectedIndex) And (i <> 4)) Then
+            If ((tmp_data(i) = CBX_BitPlaceE.SelectedIndex) And (i <> 4)) Then
                 LBL_BitPlaceE.Text = "<-"
                 GP_MakaDataTable.Enabled = False
                 doppelt = True
 
             End If
 
-            If ((tmp_data(CInt(i)) = CBX_BitPlaceF.SelectedIndex) And (i <> 5)) Then
+            If ((tmp_data(i) = CBX_BitPlaceF.SelectedIndex) And (i <> 5)) Then
                 LBL_BitPlaceF.Text = "<-"
                 GP_MakaDataTable.Enabled = False
                 doppelt = True
 
             End If
 
-            If ((tmp_data(CInt(i)) = CBX_BitPlaceG.SelectedIndex) And (i <> 6)) Then
+            If ((tmp_data(i) = CBX_BitPlaceG.SelectedIndex) And (i <> 6)) Then
                 LBL_BitPlaceG.Text = "<-"
                 GP_MakaDataTable.Enabled = False
                 doppelt = True
 
             End If
 
-            If ((tmp_data(CInt(i)) = CBX_BitPlaceP.SelectedIndex) And (i <> 7)) Then
+            If ((tmp_data(i) = CBX_BitPlaceP.SelectedIndex) And (i <> 7)) Then
                 LBL_BitPlaceP.Text = "<-"
                 GP_MakaDataTable.Enabled = False
                 doppelt = True
@@ -634,7 +634,7 @@ fehler:
     Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         Dim dateipfad As String
         Dim exe_name As String
-        Dim i As Object
+        Dim i As Integer
         Dim Sign_File As StreamWriter
         Dim exc As Exception
         ' Start is set before saving, so control events fired while the form shuts down skip
@@ -666,7 +666,7 @@ fehler:
             ' No entry count is written, so reading back depends on the array having the same
             ' length it had when saved.
             For i = 0 To Sign_Config_ASM_C_BAT_AVR.Length - 1
-                Sign_Config_ASM_C_BAT_AVR(CInt(i)).Save_Data(Sign_File)
+                Sign_Config_ASM_C_BAT_AVR(i).Save_Data(Sign_File)
             Next
             Sign_File.WriteLine(ComboBox9.SelectedIndex)
             Sign_File.WriteLine(ComboBox10.SelectedIndex)
