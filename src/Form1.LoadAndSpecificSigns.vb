@@ -201,9 +201,9 @@ Partial Public Class Form1
         ' This comes after the timer is armed. A paint skipped here is redone by the Timer2 tick.
         If Start Then Exit Sub
         Try
-            ' Scale 3 matches the factor of 3 in the click hit-tests. The dot is hidden when
+            ' Faktor is also the scale of the click hit-tests. The dot is hidden when
             ' CBX_BitPlaceP is at index 8, unless CBK_Always_P is checked.
-            PB_Zeichen.Image = Specific_Data.Make_Sign_Big_Picture(3, CBK_SegmentA.Checked, CBK_SegmentB.Checked, _
+            PB_Zeichen.Image = Specific_Data.Make_Sign_Big_Picture(Faktor, CBK_SegmentA.Checked, CBK_SegmentB.Checked, _
             CBK_SegmentC.Checked, CBK_SegmentD.Checked, CBK_SegmentE.Checked, CBK_SegmentF.Checked, _
             CBK_SegmentG.Checked, CBK_SegmentP.Checked, CBX_BitPlaceP.SelectedIndex = 8 And Not CBK_Always_P.Checked, ComboBox9.SelectedIndex)
         Catch Err_meld
@@ -218,42 +218,42 @@ Partial Public Class Form1
         Start = True
 
         Try 'Korrigiert Postion des Klickes
-            ' Each digit cell starts at (3 + 41*(i-1))*3 pixels, for example 9, 132, 255. Scanning
-            ' from 8 down picks the rightmost cell that starts left of the click. If e.X is 9 or
-            ' less, nothing matches, i ends at 0, and Anzeige_Nummer keeps its value.
+            ' Each digit cell starts at (3 + 41*(i-1))*Faktor pixels, for example 9, 132, 255.
+            ' Scanning from 8 down picks the rightmost cell that starts left of the click. If e.X is
+            ' 9 or less, nothing matches, i ends at 0, and Anzeige_Nummer keeps its value.
             For i = 8 To 1 Step -1
-                If e.X > (3 + 41 * (i - 1)) * 3 Then
+                If e.X > (3 + 41 * (i - 1)) * Faktor Then
                     Specific_Data.Anzeige_Nummer = i
                     Exit For
                 End If
             Next
             ' Segment bounds below are in unscaled units from this cell origin and are multiplied
-            ' by 3. The Y bounds are fixed pixel values.
+            ' by Faktor. The Y bounds are fixed pixel values.
             X_pos = 3 + 41 * (i - 1)
 
             'Segment A
-            If e.X > 3 * (X_pos + 14) And e.X < 3 * (X_pos + 31) And e.Y > 40 And e.Y < 50 Then : Specific_Data.AnzeigePen(i, 0) = Not (Specific_Data.AnzeigePen(i, 0)) : GoTo Treu
+            If e.X > Faktor * (X_pos + 14) And e.X < Faktor * (X_pos + 31) And e.Y > 40 And e.Y < 50 Then : Specific_Data.AnzeigePen(i, 0) = Not (Specific_Data.AnzeigePen(i, 0)) : GoTo Treu
             End If
             'Segment B
-            If e.X > 3 * (X_pos + 32) - 7 And e.X < (3 * (X_pos + 30)) + 5 + 2 And e.Y > 48 And e.Y < 93 Then : Specific_Data.AnzeigePen(i, 1) = Not (Specific_Data.AnzeigePen(i, 1)) : GoTo Treu
+            If e.X > Faktor * (X_pos + 32) - 7 And e.X < (Faktor * (X_pos + 30)) + 5 + 2 And e.Y > 48 And e.Y < 93 Then : Specific_Data.AnzeigePen(i, 1) = Not (Specific_Data.AnzeigePen(i, 1)) : GoTo Treu
             End If
             'Segment C
-            If e.X > 3 * (X_pos + 29) - 7 And e.X < (3 * (X_pos + 27)) + 5 + 2 And e.Y > 105 And e.Y < 147 Then : Specific_Data.AnzeigePen(i, 2) = Not (Specific_Data.AnzeigePen(i, 2)) : GoTo Treu
+            If e.X > Faktor * (X_pos + 29) - 7 And e.X < (Faktor * (X_pos + 27)) + 5 + 2 And e.Y > 105 And e.Y < 147 Then : Specific_Data.AnzeigePen(i, 2) = Not (Specific_Data.AnzeigePen(i, 2)) : GoTo Treu
             End If
             'Segment D
-            If e.X > 3 * (X_pos + 8) And e.X < 3 * (X_pos + 26) And e.Y > 148 And e.Y < 158 Then : Specific_Data.AnzeigePen(i, 3) = Not (Specific_Data.AnzeigePen(i, 3)) : GoTo Treu
+            If e.X > Faktor * (X_pos + 8) And e.X < Faktor * (X_pos + 26) And e.Y > 148 And e.Y < 158 Then : Specific_Data.AnzeigePen(i, 3) = Not (Specific_Data.AnzeigePen(i, 3)) : GoTo Treu
             End If
             'Segment E
-            If e.X > 3 * (X_pos + 9) - 7 And e.X < (3 * (X_pos + 7)) + 5 + 2 And e.Y > 105 And e.Y < 147 Then : Specific_Data.AnzeigePen(i, 4) = Not (Specific_Data.AnzeigePen(i, 4)) : GoTo Treu
+            If e.X > Faktor * (X_pos + 9) - 7 And e.X < (Faktor * (X_pos + 7)) + 5 + 2 And e.Y > 105 And e.Y < 147 Then : Specific_Data.AnzeigePen(i, 4) = Not (Specific_Data.AnzeigePen(i, 4)) : GoTo Treu
             End If
             'Segment F
-            If e.X > 3 * (X_pos + 12) - 7 And e.X < (3 * (X_pos + 10)) + 5 + 2 And e.Y > 48 And e.Y < 93 Then : Specific_Data.AnzeigePen(i, 5) = Not (Specific_Data.AnzeigePen(i, 5)) : GoTo Treu
+            If e.X > Faktor * (X_pos + 12) - 7 And e.X < (Faktor * (X_pos + 10)) + 5 + 2 And e.Y > 48 And e.Y < 93 Then : Specific_Data.AnzeigePen(i, 5) = Not (Specific_Data.AnzeigePen(i, 5)) : GoTo Treu
             End If
             'Segment G
-            If e.X > 3 * (X_pos + 10) And e.X < 3 * (X_pos + 28) And e.Y > 94 And e.Y < 104 Then : Specific_Data.AnzeigePen(i, 6) = Not (Specific_Data.AnzeigePen(i, 6)) : GoTo Treu
+            If e.X > Faktor * (X_pos + 10) And e.X < Faktor * (X_pos + 28) And e.Y > 94 And e.Y < 104 Then : Specific_Data.AnzeigePen(i, 6) = Not (Specific_Data.AnzeigePen(i, 6)) : GoTo Treu
             End If
             'Segment P
-            If e.X > 3 * (X_pos + 34 - 2.0) And e.X < 3 * (X_pos + 34 + 2.0) And e.Y > 153 And e.Y < 165 AndAlso CBX_BitPlaceP.SelectedIndex < 8 Then : Specific_Data.AnzeigePen(i, 7) = Not (Specific_Data.AnzeigePen(i, 7)) : GoTo Treu
+            If e.X > Faktor * (X_pos + 34 - 2.0) And e.X < Faktor * (X_pos + 34 + 2.0) And e.Y > 153 And e.Y < 165 AndAlso CBX_BitPlaceP.SelectedIndex < 8 Then : Specific_Data.AnzeigePen(i, 7) = Not (Specific_Data.AnzeigePen(i, 7)) : GoTo Treu
             End If
         Catch
         End Try
