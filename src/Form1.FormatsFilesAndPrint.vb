@@ -7,7 +7,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        ' ***** DISPLAY 1 ***** */
+        ' ***** DISPLAY 1 *****
 
         If Specific_Data.Anzeige_Nummer = 1 Then
             If BTN_Display1.Text = "Display 1" Then
@@ -19,7 +19,7 @@ Partial Public Class Form1
             BTN_Display1.Text = "Display 1"
         End If
 
-        ' ***** DISPLAY 2 ***** */
+        ' ***** DISPLAY 2 *****
 
         If Specific_Data.Anzeige_Nummer = 2 Then
             If BTN_Display2.Text = "Display 2" Then
@@ -31,7 +31,7 @@ Partial Public Class Form1
             BTN_Display2.Text = "Display 2"
         End If
 
-        ' ***** DISPLAY 3 ***** */
+        ' ***** DISPLAY 3 *****
 
         If Specific_Data.Anzeige_Nummer = 3 Then
             If BTN_Display3.Text = "Display 3" Then
@@ -43,7 +43,7 @@ Partial Public Class Form1
             BTN_Display3.Text = "Display 3"
         End If
 
-        ' ***** DISPLAY 4 ***** */
+        ' ***** DISPLAY 4 *****
 
         If Specific_Data.Anzeige_Nummer = 4 Then
             If BTN_Display4.Text = "Display 4" Then
@@ -55,7 +55,7 @@ Partial Public Class Form1
             BTN_Display4.Text = "Display 4"
         End If
 
-        ' ***** DISPLAY 5 ***** */
+        ' ***** DISPLAY 5 *****
 
         If Specific_Data.Anzeige_Nummer = 5 Then
             If BTN_Display5.Text = "Display 5" Then
@@ -67,7 +67,7 @@ Partial Public Class Form1
             BTN_Display5.Text = "Display 5"
         End If
 
-        ' ***** DISPLAY 6 ***** */
+        ' ***** DISPLAY 6 *****
 
         If Specific_Data.Anzeige_Nummer = 6 Then
             If BTN_Display6.Text = "Display 6" Then
@@ -79,7 +79,7 @@ Partial Public Class Form1
             BTN_Display6.Text = "Display 6"
         End If
 
-        ' ***** DISPLAY 7 ***** */
+        ' ***** DISPLAY 7 *****
 
         If Specific_Data.Anzeige_Nummer = 7 Then
             If BTN_Display7.Text = "Display 7" Then
@@ -91,7 +91,7 @@ Partial Public Class Form1
             BTN_Display7.Text = "Display 7"
         End If
 
-        ' ***** DISPLAY 8 ***** */
+        ' ***** DISPLAY 8 *****
 
         If Specific_Data.Anzeige_Nummer = 8 Then
             If BTN_Display8.Text = "Display 8" Then
